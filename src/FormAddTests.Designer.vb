@@ -497,6 +497,7 @@ Partial Class FormAddTests
         Me.Controls.Add(Me.ButtonCancel)
         Me.Controls.Add(Me.ButtonOK)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.KeyPreview = True
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.Name = "FormAddTests"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

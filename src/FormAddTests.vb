@@ -2,7 +2,9 @@ Public Class FormAddTests
 
 
     Public Shared Sub Start()
-
+        Using aForm As New FormAddTests
+            aForm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub ButtonCancel_Click(sender As Object, e As EventArgs) Handles ButtonCancel.Click

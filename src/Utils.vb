@@ -481,7 +481,7 @@ Module Utils
     End Function
 
     Public Function DirExe() As String
-        Return Application.StartupPath
+        Return Application.StartupPath & "\"
     End Function
 
     Public Function GetlocalIP() As String
