@@ -25,7 +25,7 @@ Public Class FormAddTests
 
     End Sub
 
-    Private Sub ButtonCheckProcess_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCheckProcess_Click(sender As Object, e As EventArgs) Handles ButtonCheckProcess.Click
 
         Dim myListOfProcess As String
         MessageBox.Show(CheckProcess(TextBoxProcess.Text, myListOfProcess) & vbCrLf & myListOfProcess)
@@ -154,6 +154,10 @@ Public Class FormAddTests
 
     Private Sub ButtonTestCPU_Click(sender As Object, e As EventArgs) Handles ButtonTestCPU.Click
         MsgBox(GetCpuUsage())
+    End Sub
+
+    Private Sub ButtonTestService_Click(sender As Object, e As EventArgs) Handles ButtonTestService.Click
+        MsgBox(CheckIfServiceIsRunning(TextBoxService.Text))
     End Sub
 
     Private Sub ButtonTestBackup_Click(sender As Object, e As EventArgs) Handles ButtonTestBackup.Click

@@ -65,6 +65,10 @@ Module Utils
 
     Public Function CheckIfServiceIsRunning(ByVal serviceName As String) As Boolean
         Dim flag As Boolean
+        Dim searcher As New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_Service")
+        For Each queryObj As ManagementObject In searcher.Get()
+            If queryObj("Name") = serviceName Then flag = (queryObj("State") = "Running")
+        Next
         Return flag
     End Function
 

@@ -25,6 +25,7 @@ Module TestHelpers
                      For i As Integer = 1 To requests
                          Dim context As HttpListenerContext = listener.GetContext()
                          Dim bytes() As Byte = Encoding.UTF8.GetBytes(body)
+                         context.Response.ContentLength64 = bytes.Length
                          context.Response.OutputStream.Write(bytes, 0, bytes.Length)
                          context.Response.Close()
                      Next
