@@ -116,6 +116,9 @@ Module Utils
         'Pour avoir la quantité de mémoire vive disponible
         Dim WmiLSAsearcher As New ManagementObjectSearcher("Select * from Win32_PerfFormattedData_PerfOS_Memory")
         Dim resultatRAMLibre
+        For Each queryObj As ManagementObject In WmiLSAsearcher.Get()
+            resultatRAMLibre = queryObj("AvailableMBytes")
+        Next
         Return resultatRAMLibre
     End Function
 
