@@ -31,4 +31,26 @@ Public Class UtilsTests
         Assert.EndsWith(" shown", File.ReadAllLines(log).Single)
     End Sub
 
+    <Fact>
+    Sub WebpageResponseTimeIsInSecondsOr9999()
+        Assert.InRange(CDbl(WebpageResponseTime(Serve("ok"))), 0, 5)
+        Assert.Equal("9999", WebpageResponseTime("http://127.0.0.1:" & ClosedPort() & "/"))
+    End Sub
+
+    <Fact>
+    Sub FileHelpersWorkInAFolderTheyCreate()
+        Dim folder As String = VerifRepertoire(Path.Combine(Path.GetTempPath(), "valbevex-" & Guid.NewGuid.ToString))
+        Assert.EndsWith("\", folder)
+        Assert.True(Directory.Exists(folder))
+        File.WriteAllText(folder & "a.txt", "contenu")
+        Assert.True(RenameFile(folder & "a.txt", folder & "b.txt"))
+        Assert.False(IsFileExist(folder & "a.txt"))
+        Assert.Equal("contenu", getContentFile(folder & "b.txt"))
+        Assert.True(DeleteFile(folder & "b.txt"))
+        Assert.Null(getContentFile(folder & "b.txt"))
+        Assert.Equal(0, StringToLong("abc"))
+        Assert.Equal(CStr(#1/2/1970#), ConvertUnixTimeStampToDateTime(86400))
+        Directory.Delete(folder)
+    End Sub
+
 End Class
