@@ -25,12 +25,17 @@ Public Class IniFile
     End Sub
 
     Public Function AddSection(ByVal aName As String) As IniSection
-        Dim section As IniSection = Sections.Find(Function(s) String.Equals(s.Name, aName, StringComparison.OrdinalIgnoreCase))
-        If section Is Nothing Then
-            section = New IniSection With {.Name = aName}
-            Sections.Add(section)
+        Return Named(Sections, aName)
+    End Function
+
+    ' The item called aName, added at the end when there is none.
+    Private Shared Function Named(Of T As {IniItem, New})(ByVal items As List(Of T), ByVal aName As String) As T
+        Dim item As T = items.Find(Function(i) String.Equals(i.Name, aName, StringComparison.OrdinalIgnoreCase))
+        If item Is Nothing Then
+            item = New T With {.Name = aName}
+            items.Add(item)
         End If
-        Return section
+        Return item
     End Function
 
     Public Sub Save(ByVal aFile As String)
@@ -44,22 +49,21 @@ Public Class IniFile
         File.WriteAllText(aFile, text.ToString)
     End Sub
 
-    Public Class IniSection
+    Public Class IniItem
         Public Name As String
+    End Class
+
+    Public Class IniSection
+        Inherits IniItem
         Public ReadOnly Keys As New List(Of IniKey)
 
         Public Function AddKey(ByVal aName As String) As IniKey
-            Dim key As IniKey = Keys.Find(Function(k) String.Equals(k.Name, aName, StringComparison.OrdinalIgnoreCase))
-            If key Is Nothing Then
-                key = New IniKey With {.Name = aName}
-                Keys.Add(key)
-            End If
-            Return key
+            Return Named(Keys, aName)
         End Function
     End Class
 
     Public Class IniKey
-        Public Name As String
+        Inherits IniItem
         Public Value As String
     End Class
 
