@@ -83,6 +83,7 @@ Public Class FormAddTests
         End If
 
         If e.KeyCode = Keys.Escape Then
+            TestAdd = ""
             Close()
             Exit Sub
         End If
@@ -149,7 +150,12 @@ Public Class FormAddTests
 
     Private Sub ButtonTestPort_Click_1(sender As Object, e As EventArgs) Handles ButtonTestPort.Click
         Dim myError As String
-        MessageBox.Show(CheckPort(Split(TextBoxPort.Text, ":", -1, CompareMethod.Text)(0), CInt(Split(TextBoxPort.Text, ":", -1, CompareMethod.Text)(1)), myError) & vbCrLf & myError)
+        Try
+            MessageBox.Show(CheckPort(Split(TextBoxPort.Text, ":", -1, CompareMethod.Text)(0), CInt(Split(TextBoxPort.Text, ":", -1, CompareMethod.Text)(1)), myError) & vbCrLf & myError)
+        Catch ex As Exception
+            ' An address without ":port", or a port that is not a number.
+            MessageBox.Show(False & vbCrLf & ex.Message)
+        End Try
     End Sub
 
     Private Sub ButtonTestCPU_Click(sender As Object, e As EventArgs) Handles ButtonTestCPU.Click

@@ -22,11 +22,18 @@ Public Class FormAddTestsTests
     End Sub
 
     <Fact>
-    Sub AnnulerAddsNothing()
+    Sub AnnulerOrEscapeAddsNothing()
         TestAdd = "port#127.0.0.1:8384#10#Mon Test"
         Using aForm As New FormAddTests
             aForm.Show()
             aForm.ButtonCancel.PerformClick()
+        End Using
+        Assert.Equal("", TestAdd)
+
+        TestAdd = "port#127.0.0.1:8384#10#Mon Test"
+        Using aForm As New FormAddTests
+            aForm.Show()
+            TypeKey(aForm.TextBoxNomTest, Keys.Escape)
         End Using
         Assert.Equal("", TestAdd)
     End Sub
@@ -37,11 +44,26 @@ Public Class FormAddTestsTests
         Using aForm As New FormAddTests
             aForm.Show()
             aForm.TabControl1.SelectedIndex = 5
-            ' A typed Enter: WM_KEYDOWN handed to the window procedure of the focused text box.
-            Dim keyDown As Message = Message.Create(aForm.TextBoxNomTest.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
-            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aForm.TextBoxNomTest, {keyDown})
+            TypeKey(aForm.TextBoxNomTest, Keys.Enter)
         End Using
         Assert.Equal("ping#192.168.1.254#10#Mon Test", TestAdd)
+    End Sub
+
+    <Fact>
+    Sub PortTesterShowsTheErrorOfAnAddressWithoutPort()
+        Dim shown As Form = Nothing
+        Using aForm As New FormAddTests
+            aForm.Show()
+            aForm.TabControl1.SelectedIndex = 6
+            aForm.TextBoxPort.Text = "127.0.0.1"
+            WhenShown(Of Form)(Sub(box)
+                                   shown = box
+                                   box.Close()
+                               End Sub)
+            aForm.ButtonTestPort.PerformClick()
+            Assert.NotNull(shown)
+            Assert.NotSame(aForm, shown)
+        End Using
     End Sub
 
 End Class

@@ -34,16 +34,22 @@ Module TestHelpers
         Return url
     End Function
 
-    ' Runs action on the first form of type T to open from now on, as a user would act on it.
+    ' Runs action on the newest form of type T once one is open, as a user would act on it.
     Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
         Dim handler As EventHandler = Nothing
         handler = Sub()
-                      Dim aForm As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+                      Dim aForm As T = Application.OpenForms.OfType(Of T).LastOrDefault
                       If aForm Is Nothing Then Exit Sub
                       RemoveHandler Application.Idle, handler
                       action(aForm)
                   End Sub
         AddHandler Application.Idle, handler
+    End Sub
+
+    ' A typed key: WM_KEYDOWN handed to the window procedure of the focused control.
+    Sub TypeKey(ByVal aControl As Control, ByVal aKey As Keys)
+        Dim keyDown As Message = Message.Create(aControl.Handle, &H100, New IntPtr(aKey), IntPtr.Zero)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aControl, {keyDown})
     End Sub
 
     ' Writes the stand-in WMI's data for one class and points the stand-in at it.
