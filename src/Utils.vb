@@ -74,7 +74,7 @@ Module Utils
 
     Public Function CheckSecurityCenter(ByRef Infos As String) As Long
 
-        Dim res As Long
+        Dim res As Long = 1
 
         Dim WmiLSAsearcher As New ManagementObjectSearcher("Select * from AntivirusProduct")
 
@@ -94,7 +94,8 @@ Module Utils
                 If Mid(productState, 2, 2) = "10" Or Mid(productState, 2, 2) = "11" Then
                     Infos = productName & "AntiVirus enabled"
                     ' The first enabled product returns 0 at once, even if an earlier one was
-                    ' disabled. With no products at all, res stays 0 and Infos is left unchanged.
+                    ' disabled. With no enabled product, res stays 1; with none at all, Infos is
+                    ' left unchanged.
                     Return 0
                 ElseIf Mid(productState, 2, 2) = "00" Or Mid(productState, 2, 2) = "01" Then
                     Infos = productName & "AntiVirus disabled"
@@ -232,6 +233,7 @@ Module Utils
         myCounter.NextValue()
         System.Threading.Thread.Sleep(1000)
         Dim Cpu As Long = CLng(myCounter.NextValue())
+        myCounter.Dispose()
         Return Cpu
 
     End Function
@@ -269,6 +271,7 @@ Module Utils
             tcpClient.Close()
             Return True
         Catch ex As Exception
+            tcpClient.Close()
             Infos = ex.Message
             Return False
         End Try
@@ -282,7 +285,7 @@ Module Utils
         Dim myhttp As System.Net.WebRequest = System.Net.WebRequest.Create(anUrl)
         Try
             Dim DateDeb = Now()
-            myhttp.GetResponse()
+            myhttp.GetResponse().Close()
             Infos = "Ok"
             Return 0
         Catch ex As System.Exception
@@ -445,8 +448,7 @@ Module Utils
 
         If GetDiskFreeSpaceEx("c:\", aa, bb, cc) <> 0 Then
 
-            sizeC = bb.ToString()
-            Return True
+            Return bb.ToString()
         End If
     End Function
 
@@ -547,7 +549,7 @@ Module Utils
 
     End Function
 
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Long, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Long) As Long
+    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As IntPtr
 
     Public Function ShellExecuteSam(ByVal aFile As String, ByVal Params As String) As Boolean
 
@@ -668,7 +670,6 @@ Module Utils
 
             ' The wait limit in ms, one minute.
             Dim Time As Integer = 60000
-            myProcess.WaitForExit(Time)
             If Not (myProcess.WaitForExit(Time)) Then
                 Infos = "TimeOut"
                 Exit Function
@@ -680,26 +681,26 @@ Module Utils
         End Try
 
         Try
-            Dim objStreamReader As New StreamReader(DirExe() & "urbackup.txt")
-            Dim str_line As String
+            Using objStreamReader As New StreamReader(DirExe() & "urbackup.txt")
+                Dim str_line As String
 
-            Do
-                str_line = objStreamReader.ReadLine
-                If InStr(1, str_line, "last_backup_time", CompareMethod.Text) > 0 Then
-                    ' A line such as "last_backup_time": 1234, is split on ":" to take the number.
-                    ' Commas and quotes are stripped, and the seconds are added to the Unix epoch.
-                    ' A backup older than 7 days returns False. If no such line exists, the result
-                    ' stays False and Infos is unchanged.
-                    Dim LastSave As DateTime = Convert.ToDateTime(ConvertUnixTimeStampToDateTime(Trim(Replace(Replace(Split(str_line, ":", , CompareMethod.Text)(1), ",", "", 1, -1, CompareMethod.Text), """", "", 1, -1, CompareMethod.Text))))
-                    Infos = LastSave
-                    If DateDiff("d", LastSave, Now) > 7 Then
-                        CheckUrbackup = False
-                    Else
-                        CheckUrbackup = True
+                Do
+                    str_line = objStreamReader.ReadLine
+                    If InStr(1, str_line, "last_backup_time", CompareMethod.Text) > 0 Then
+                        ' A line such as "last_backup_time": 1234, is split on ":" to take the number.
+                        ' Commas and quotes are stripped, and the seconds are added to the Unix epoch.
+                        ' A backup older than 7 days returns False. If no such line exists, the result
+                        ' stays False and Infos is unchanged.
+                        Dim LastSave As DateTime = Convert.ToDateTime(ConvertUnixTimeStampToDateTime(Trim(Replace(Replace(Split(str_line, ":", , CompareMethod.Text)(1), ",", "", 1, -1, CompareMethod.Text), """", "", 1, -1, CompareMethod.Text))))
+                        Infos = LastSave
+                        If DateDiff("d", LastSave, Now) > 7 Then
+                            CheckUrbackup = False
+                        Else
+                            CheckUrbackup = True
+                        End If
                     End If
-                End If
-            Loop Until str_line Is Nothing
-            objStreamReader.Close()
+                Loop Until str_line Is Nothing
+            End Using
 
         Catch ex As Exception
             Infos = "urbackup.txt Erreur"

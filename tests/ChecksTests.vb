@@ -35,7 +35,11 @@ Public Class ChecksTests
     <Fact>
     Sub UrlAnswersZeroWhenThePageResponds()
         Dim infos As String = ""
-        Assert.Equal(0, CheckURL(Serve("ok"), infos))
+        ' Each check lets its connection go, so checks of one host keep answering.
+        Dim url As String = Serve("ok", 3)
+        For i As Integer = 1 To 3
+            Assert.Equal(0, CheckURL(url, infos))
+        Next
         Assert.Equal("Ok", infos)
         Assert.Equal(1, CheckURL("http://127.0.0.1:" & ClosedPort() & "/", infos))
     End Sub
@@ -80,6 +84,9 @@ Public Class ChecksTests
         SetWmiData("AntiVirusProduct", "displayName=Defender;productState=393472")
         Assert.Equal(1, CheckSecurityCenter(infos))
         Assert.Equal("DefenderAntiVirus disabled", infos)
+        ' No product at all is no protection.
+        SetWmiData("AntiVirusProduct")
+        Assert.Equal(1, CheckSecurityCenter(infos))
         File.Delete(Path.Combine(Environment.GetEnvironmentVariable("WMI_DATA_DIR"), "AntiVirusProduct.txt"))
         Assert.Equal(1, CheckSecurityCenter(infos))
     End Sub
