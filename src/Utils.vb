@@ -17,7 +17,7 @@ Module Utils
     ''' <summary>
     ''' Created on first use by AddDebugMessage.
     ''' </summary>
-    Dim mer As Maitre
+    Dim debugLog As Maitre
     Public DebugMe As Boolean
     Public TestAdd As String
     Public InputBoxString As String
@@ -115,9 +115,9 @@ Module Utils
 
     Public Function GetRamFree()
         'Pour avoir la quantité de mémoire vive disponible
-        Dim WmiLSAsearcher As New ManagementObjectSearcher("Select * from Win32_PerfFormattedData_PerfOS_Memory")
+        Dim searcher As New ManagementObjectSearcher("Select * from Win32_PerfFormattedData_PerfOS_Memory")
         Dim resultatRAMLibre
-        For Each queryObj As ManagementObject In WmiLSAsearcher.Get()
+        For Each queryObj As ManagementObject In searcher.Get()
             resultatRAMLibre = queryObj("AvailableMBytes")
         Next
         Return resultatRAMLibre
@@ -127,13 +127,13 @@ Module Utils
 
         Dim Client As New WebClient()
         Dim ValueFile As String
-        Dim RAMfree As String
+        Dim fileName As String
         Try
             ' Each call overwrites inondation.htm beside the executable and then reads it back.
             Client.DownloadFile(anUrl, DirExe() & "inondation.htm")
 
-            RAMfree = DirExe() & "inondation.htm"
-            ValueFile = LCase(getContentFile(RAMfree))
+            fileName = DirExe() & "inondation.htm"
+            ValueFile = LCase(getContentFile(fileName))
             ValueFile = Replace(ValueFile, vbCrLf, " ")
             ValueFile = Replace(ValueFile, vbTab, " ")
             ' Split on the closing tag first and keep the part before it, then split on the
@@ -442,13 +442,13 @@ Module Utils
     Private Declare Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpDirectoryName As String, ByRef lpFreeBytesAvailableToCaller As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Boolean
 
     Public Function sizeC() As String
-        Dim aa As UInt64 = 0
-        Dim bb As UInt64 = 0
-        Dim cc As UInt64 = 0
+        Dim freeBytesAvailable As UInt64 = 0
+        Dim totalBytes As UInt64 = 0
+        Dim totalFreeBytes As UInt64 = 0
 
-        If GetDiskFreeSpaceEx("c:\", aa, bb, cc) <> 0 Then
+        If GetDiskFreeSpaceEx("c:\", freeBytesAvailable, totalBytes, totalFreeBytes) <> 0 Then
 
-            Return bb.ToString()
+            Return totalBytes.ToString()
         End If
     End Function
 
@@ -608,8 +608,8 @@ Module Utils
     'Ajout Debug
     Public Sub AddDebugMessage(ByVal aMess As String)
 
-        If mer Is Nothing Then mer = New Maitre
-        mer.AddDebugMessage(aMess)
+        If debugLog Is Nothing Then debugLog = New Maitre
+        debugLog.AddDebugMessage(aMess)
 
     End Sub
 
