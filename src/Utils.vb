@@ -240,7 +240,7 @@ Module Utils
 
     Public Function CheckHDD(ByRef Hdd As String) As String
 
-        Dim flag As String = True
+        Dim usedPercent As String
 
         Try
             Dim objDrive As System.IO.DriveInfo
@@ -251,14 +251,14 @@ Module Utils
 
             ' Returns the used percentage, so 80% free gives "20". Any failure, such as an unknown
             ' drive letter, gives "100".
-            flag = (100 - freePercent)
+            usedPercent = (100 - freePercent)
 
         Catch ex As Exception
-            flag = 100
+            usedPercent = 100
 
         End Try
 
-        Return flag
+        Return usedPercent
 
     End Function
 
