@@ -76,8 +76,6 @@ Module Utils
 
         Dim res As Long = 1
 
-        Dim WmiLSAsearcher As New ManagementObjectSearcher("Select * from AntivirusProduct")
-
         Try
             Dim productName As String
 
@@ -284,7 +282,6 @@ Module Utils
         ' GetResponse throw a WebException, so they count as 1.
         Dim myhttp As System.Net.WebRequest = System.Net.WebRequest.Create(anUrl)
         Try
-            Dim DateDeb = Now()
             myhttp.GetResponse().Close()
             Infos = "Ok"
             Return 0
@@ -504,7 +501,6 @@ Module Utils
 
     Public Function AutoUpdate() As Boolean
         Application.UseWaitCursor = True
-        Dim wWEB As New System.Net.WebClient()
 
 
         Return False
@@ -559,10 +555,6 @@ Module Utils
         If InStr(aFile, "http", CompareMethod.Text) > 0 Then
             ShellExecute(0, "open", aFile, 0, 0, 1)
         Else
-            Dim myProcess As New System.Diagnostics.Process
-            Dim myProcessStartInfo As New System.Diagnostics.ProcessStartInfo(aFile)
-            myProcessStartInfo.UseShellExecute = False
-            myProcessStartInfo.WindowStyle = ProcessWindowStyle.Normal
             System.Diagnostics.Process.Start(aFile, Params)
         End If
 
@@ -589,7 +581,6 @@ Module Utils
 
         ' Lists updates not yet installed. The function returns True when any are pending.
         Dim searchResult = wuaSearcher.Search("IsInstalled=0")
-        Dim updateInfo = searchResult.Updates
         If searchResult.Updates.Count = 0 Then
             Infos = "No pending Updates"
         Else
