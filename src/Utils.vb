@@ -334,11 +334,7 @@ Module Utils
         ' defValue.
         Dim returnValue As New System.Text.StringBuilder(500)
         GetPrivateProfileString(aSection, aKey, defValue, returnValue, returnValue.Capacity, TheIniFile)
-        Dim x As New System.Text.UTF8Encoding()
-        Dim y As Byte() = x.GetBytes(returnValue.ToString)
-        Dim z As String = x.GetString(y)
-
-        Return z
+        Return returnValue.ToString
 
         If Err.Number Then
             Return defValue
@@ -468,7 +464,7 @@ Module Utils
         Dim mySTR As String
         ' The API reports kilobytes, so dividing twice by 1024 gives GB. For example, 16777216 KB
         ' gives "16".
-        mySTR = Val(totalMem.ToString) / 1024 / 1024
+        mySTR = totalMem / 1024 / 1024
         Return mySTR
     End Function
 
