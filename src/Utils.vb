@@ -566,7 +566,7 @@ Module Utils
 #Region "..:: Update Windows ::.."
     Public Function CheckForUpdates(ByRef Infos As String) As Boolean
 
-        Dim retCode As Boolean = 0
+        Dim retCode As Boolean = False
         Dim wuaSession As Object = CreateObject("Microsoft.Update.Session")
         Dim service = CreateObject("Microsoft.Update.ServiceManager").AddScanPackageService("Offline Sync Service", "c:\wsusscan.cab")
         Dim wuaSearcher = wuaSession.CreateUpdateSearcher()
@@ -581,7 +581,7 @@ Module Utils
             Infos = "No pending Updates"
         Else
             Infos = searchResult.Updates.Count & " Updates"
-            retCode = 1
+            retCode = True
         End If
 
         Return retCode
